@@ -6,7 +6,7 @@ Public Class Programm
     Private Sub tb_crypt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tb_crypt.Click
         ' Ё and ё lie outside the а-я and А-Я code ranges, so they are stripped from the key. The
         ' cleaned key is written back to the box, and decrypting later uses it.
-        tb_key.Text = Regex.Replace(tb_key.Text, "[^а-яА-Я_0-9]", "")
+        tb_key.Text = Regex.Replace(tb_key.Text, "[^а-яА-Я]", "")
         tb_out.Text = crypt(tb_key.Text, tb_out.Text)
         Label3.Text = "CR, Entropy: " + getEntopyPercent(tb_out.Text)
     End Sub

@@ -27,7 +27,7 @@ Public Class ProgrammTests
 
     <Fact>
     Public Sub CryptCleansKeyAndSkipsNonLetters()
-        Using form = Press("Е Ё-Бq!", "ш,ш", "tb_crypt")
+        Using form = Press("Е1 Ё-Б_q!", "ш,ш", "tb_crypt")
             Assert.Equal("ЕБ", form.Controls("tb_key").Text)
             Assert.Equal("Э,Щ", form.Controls("tb_out").Text)
             Assert.Equal("CR, Entropy: " & Programm.getEntopyPercent("Э,Щ"), form.Controls("Label3").Text)
