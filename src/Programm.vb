@@ -13,7 +13,7 @@ Public Class Programm
 
 
     Private Sub bt_de_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_de.Click
-        tb_out.Text = DeCrypt(tb_key.Text, tb_out.Text)
+        tb_out.Text = DeCrypt(Regex.Replace(tb_key.Text, "[^а-яА-Я]", ""), tb_out.Text)
         Label3.Text = "DE, Entropy: " + getEntopyPercent(tb_out.Text)
     End Sub
 
